@@ -1,0 +1,20 @@
+Module GlobalModule
+    ''' <summary>
+    ''' パスワードを取得する。
+    ''' </summary>
+    Public Function mdlGetPassword() As String
+        Dim PASS As String = "PASSWORD_PLACEHOLDER"
+        PASS = System.BitConverter.ToString(System.Text.UTF8Encoding.UTF8.GetBytes(PASS)).Replace("-", "")
+        Return PASS
+    End Function
+
+
+    ''' <summary>
+    ''' 送信内容を作成する為のトークンを発行する。
+    ''' </summary>
+    Public Function getToken(ByVal param As Date) As Object
+        Dim token As String = CStr(param.Year * 365 + param.Month * 30 + param.Day)
+        token += DateTime.Now.ToString
+        Return token
+    End Function
+End Module
