@@ -8,7 +8,8 @@ Public Class Form1Tests
 
     Private Function FileRoundTrip(oldFormat As Boolean) As Byte()
         Dim source As String = Path.GetTempFileName()
-        File.WriteAllBytes(source, New Byte() {1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11, 12, 13, 14, 15, 16, 17})
+        Dim plain As Byte() = {1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11, 12, 13, 14, 15, 16, 17}
+        File.WriteAllBytes(source, plain)
         Using f As New Form1
             f.Show()
             f.CheckBox1.Checked = oldFormat
@@ -18,8 +19,8 @@ Public Class Form1Tests
             Click(f, f.Button2, source & ".enc")
         End Using
         Dim encrypted As Byte() = File.ReadAllBytes(source & ".enc")
-        Assert.NotEqual(File.ReadAllBytes(source), encrypted)
-        Assert.Equal(File.ReadAllBytes(source), File.ReadAllBytes(source & ".dec"))
+        Assert.NotEqual(plain, encrypted)
+        Assert.Equal(plain, File.ReadAllBytes(source & ".dec"))
         Return encrypted
     End Function
 
