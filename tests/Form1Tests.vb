@@ -41,6 +41,7 @@ Public Class Form1Tests
             Dim encrypted As String = Click(f, f.Button3, "Hello, music")
             Assert.NotEqual("Hello, music", encrypted)
             Assert.Equal("Hello, music", Click(f, f.Button4, encrypted))
+            Assert.Equal("音楽ファイル", Click(f, f.Button4, Click(f, f.Button3, "音楽ファイル")))
             Assert.Equal("A9993E364706816ABA3E25717850C26C9CD0D89D", Click(f, f.Button5, "abc"))
             Assert.StartsWith(CStr(Today.Year * 365 + Today.Month * 30 + Today.Day), Click(f, f.Button6, ""))
         End Using
