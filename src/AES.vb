@@ -148,7 +148,7 @@ Module AES
     End Function
 
 
-    Public Function HASH_SHA256(ByVal data As String) As String
+    Public Function HASH_SHA1(ByVal data As String) As String
         Dim sha As New System.Security.Cryptography.SHA1Managed
         Dim hashValue() As Byte
         Dim oText() As Byte

@@ -24,7 +24,7 @@ Public Class Form1
     End Sub
 
     Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
-        TextBox2.Text = HASH_SHA256(TextBox1.Text)
+        TextBox2.Text = HASH_SHA1(TextBox1.Text)
     End Sub
 
     Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
