@@ -12,8 +12,8 @@ Module GlobalModule
     ''' <summary>
     ''' 送信内容を作成する為のトークンを発行する。
     ''' </summary>
-    Public Function getToken(ByVal param As Date) As Object
-        Dim token As String = CStr(param.Year * 365 + param.Month * 30 + param.Day)
+    Public Function getToken(ByVal issueDate As Date) As Object
+        Dim token As String = CStr(issueDate.Year * 365 + issueDate.Month * 30 + issueDate.Day)
         token += DateTime.Now.ToString
         Return token
     End Function
