@@ -28,6 +28,6 @@ Public Class Form1
     End Sub
 
     Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
-        TextBox2.Text = CStr(getToken(Today))
+        TextBox2.Text = getToken(Today)
     End Sub
 End Class

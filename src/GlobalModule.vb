@@ -12,7 +12,7 @@ Module GlobalModule
     ''' <summary>
     ''' 送信内容を作成する為のトークンを発行する。
     ''' </summary>
-    Public Function getToken(ByVal issueDate As Date) As Object
+    Public Function getToken(ByVal issueDate As Date) As String
         Dim token As String = CStr(issueDate.Year * 365 + issueDate.Month * 30 + issueDate.Day)
         token += DateTime.Now.ToString
         Return token
