@@ -41,8 +41,7 @@ Module AES
             AES.Key = hash
             AES.Mode = Security.Cryptography.CipherMode.ECB
             Dim AESEncrypter As System.Security.Cryptography.ICryptoTransform = AES.CreateEncryptor
-            Dim Buffer As Byte() = input
-            encrypted = (AESEncrypter.TransformFinalBlock(Buffer, 0, Buffer.Length))
+            encrypted = AESEncrypter.TransformFinalBlock(input, 0, input.Length)
             Return encrypted
         Catch ex As Exception
             Return Nothing
@@ -50,7 +49,6 @@ Module AES
     End Function
 
     Public Function AES_EncryptBIN2(ByVal input() As Byte, ByVal pass As String) As Byte()
-        Dim plainBytes As Byte() = input
         Dim encryptedBytes() As Byte = Nothing
 
         Dim passphraseBytes As Byte() = Encoding.UTF8.GetBytes(pass)
@@ -71,7 +69,7 @@ Module AES
         AES.Mode = CipherMode.CBC
 
         Dim cs As New CryptoStream(ms, AES.CreateEncryptor(), CryptoStreamMode.Write)
-        cs.Write(plainBytes, 0, plainBytes.Length)
+        cs.Write(input, 0, input.Length)
         cs.Close()
         encryptedBytes = ms.ToArray()
 
@@ -111,8 +109,7 @@ Module AES
             AES.Key = hash
             AES.Mode = Security.Cryptography.CipherMode.ECB
             Dim AESDecrypter As System.Security.Cryptography.ICryptoTransform = AES.CreateDecryptor
-            Dim Buffer As Byte() = input
-            decrypted = (AESDecrypter.TransformFinalBlock(Buffer, 0, Buffer.Length))
+            decrypted = AESDecrypter.TransformFinalBlock(input, 0, input.Length)
             Return decrypted
         Catch ex As Exception
             Return Nothing
@@ -155,7 +152,7 @@ Module AES
         Dim returnvalue As String
 
         oText = System.Text.UTF8Encoding.UTF8.GetBytes(data)
-        hashValue = sha.ComputeHash(oText).ToArray()
+        hashValue = sha.ComputeHash(oText)
         returnvalue = BitConverter.ToString(hashValue).Replace("-", "")
 
         Return returnvalue
